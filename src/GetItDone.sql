@@ -1,0 +1,5 @@
+CREATE TABLE Options (CategoryID INTEGER, Sound INTEGER, Registered INTEGER, RegNum TEXT, RegName TEXT, ShowInTask INTEGER, StartUp INTEGER, VersionBig INTEGER, VersionSmall INTEGER);
+INSERT INTO Options VALUES (-1, 1, 0, '', '', 1, 0, 2, 1);
+CREATE TABLE Categories (ID INTEGER PRIMARY KEY AUTOINCREMENT, Name TEXT);
+INSERT INTO Categories (Name) VALUES ('Today');
+CREATE TABLE ToDo (ID INTEGER PRIMARY KEY AUTOINCREMENT, Title TEXT, Description TEXT, Priority INTEGER, Category INTEGER, Link TEXT, Status TEXT);
