@@ -144,6 +144,12 @@ Public Class frmMain
                 Exit Sub
             End If
             If Refreshing = True Then Exit Sub
+            ' The list still handles the click after this event, so the update and the reload run
+            ' once it is done; sender is Nothing on that second call.
+            If sender IsNot Nothing Then
+                lstToDo.BeginInvoke(New ItemCheckEventHandler(AddressOf lstToDo_ItemCheck), Nothing, e)
+                Exit Sub
+            End If
             ' Setting Checked inside this handler raises ItemCheck again; the flag makes that
             ' nested call return at once.
             Refreshing = True
@@ -156,8 +162,9 @@ Public Class frmMain
                 ADO.ExSQL("Update ToDo Set Status = '0' Where ID = " & Tasks(e.Index).ID)
             End If
             lstToDo.Refresh()
-            ' The list is redrawn first, so the new check mark stays on screen for half a second
-            ' before the row is removed.
+            ' The list is redrawn and the drawing handed to the screen first, so the new check mark
+            ' stays on screen for half a second before the row is removed.
+            Application.DoEvents()
             Sleep(500)
             ' Index 2 is "All". In the other views the changed row no longer matches the filter,
             ' so it is removed.

@@ -1,0 +1,8 @@
+# Sourced by run.sh and tests/run: sets up the stand-ins that the program finds on Windows.
+# Fonts ("Microsoft Sans Serif" drawn with Liberation Sans) and the code's backslash paths.
+export FONTCONFIG_FILE="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)/fonts.conf" MONO_IOMAP=all
+# Windows always has the per-user Run key; Mono's registry has it only once it is made.
+mkdir -p ~/.mono/registry/CurrentUser/software/microsoft/windows/currentversion/run
+# The printer: CUPS with a PDF queue, whose pages land in ~/PDF.
+pgrep -x cupsd >/dev/null || cupsd
+lpstat -p PDF >/dev/null 2>&1 || { lpadmin -p PDF -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null && lpadmin -d PDF; }
