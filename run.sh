@@ -4,4 +4,8 @@
 here=$(cd "$(dirname "$0")" && pwd)
 source "$here/stubs/setup.sh"
 dotnet build -v q --nologo "$here/src" >/dev/null || exit 1
-exec stdbuf -oL mono "$here/src/bin/Debug/net48/GetItDone.exe" "$@"
+# Windows names the process after its exe, and the one-copy check counts the processes of that
+# name: Mono runs here as a link named after the program.
+out="$here/src/bin/Debug/net48"
+host_process "$out/GetItDone"
+exec stdbuf -oL "$out/GetItDone" "$out/GetItDone.exe" "$@"

@@ -674,6 +674,8 @@ Public Class frmMain
             ttLstToDo.SetToolTip(cboToDoView, "View complete/incomplete tasks or both!")
             Me.Cursor = Cursors.Default
             If IsStartUp Then
+                ' Keeps the place set below rather than centring the window once it has loaded.
+                Me.StartPosition = FormStartPosition.Manual
                 Me.curSpot = Me.Location
                 ' Hides the window by moving it past the left edge of the screen. With a width of
                 ' 432, Left becomes -442. notifyicon_Click treats Left below -30 as hidden.

@@ -6,3 +6,5 @@ mkdir -p ~/.mono/registry/CurrentUser/software/microsoft/windows/currentversion/
 # The printer: CUPS with a PDF queue, whose pages land in ~/PDF.
 pgrep -x cupsd >/dev/null || cupsd
 lpstat -p PDF >/dev/null 2>&1 || { lpadmin -p PDF -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null && lpadmin -d PDF; }
+# Mono under another name: Mono names other processes after the binary they run.
+host_process() { [ -x "$1" ] || ln -f "$(readlink -f "$(command -v mono)")" "$1" 2>/dev/null || cp "$(readlink -f "$(command -v mono)")" "$1"; }
