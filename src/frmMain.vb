@@ -134,6 +134,12 @@ Public Class frmMain
     ''' </summary>
     Private Sub lstToDo_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles lstToDo.ItemCheck
         Try
+            ' The list still handles the click after this event, so the handler runs again once it
+            ' is done, with sender Nothing, and only that call changes the list.
+            If sender IsNot Nothing And Refreshing = False Then
+                lstToDo.BeginInvoke(New ItemCheckEventHandler(AddressOf lstToDo_ItemCheck), Nothing, e)
+                Exit Sub
+            End If
             ' This test comes before the Refreshing guard, so the register row is forced back to
             ' unchecked in every state. Setting e.NewValue is what cancels the check.
             If Tasks(e.Index).Priority = 11 Then
@@ -144,12 +150,6 @@ Public Class frmMain
                 Exit Sub
             End If
             If Refreshing = True Then Exit Sub
-            ' The list still handles the click after this event, so the update and the reload run
-            ' once it is done; sender is Nothing on that second call.
-            If sender IsNot Nothing Then
-                lstToDo.BeginInvoke(New ItemCheckEventHandler(AddressOf lstToDo_ItemCheck), Nothing, e)
-                Exit Sub
-            End If
             ' Setting Checked inside this handler raises ItemCheck again; the flag makes that
             ' nested call return at once.
             Refreshing = True
@@ -534,7 +534,7 @@ Public Class frmMain
             ResetCategories()
             Me.cboToDoCategory.SelectedValue = i
             ' If that category is gone, nothing is shown and "View All" is selected instead.
-            If Me.cboToDoCategory.GetItemText(Me.cboToDoCategory.SelectedItem) = "" Then
+            If Me.cboToDoCategory.SelectedItem Is Nothing OrElse Me.cboToDoCategory.GetItemText(Me.cboToDoCategory.SelectedItem) = "" Then
                 Me.cboToDoCategory.SelectedItem = Me.cboToDoCategory.Items(0)
             End If
             cboToDoView_SelectedIndexChanged(Nothing, Nothing)
@@ -727,6 +727,8 @@ Public Class frmMain
         ' 1 hides to the tray by moving the window off screen. Any other value uses a normal
         ' taskbar minimize.
         If Options.ShowInTask = 1 Then
+            ' Keeps this place when the window is made again for the taskbar change.
+            Me.StartPosition = FormStartPosition.Manual
             Me.Left = -Me.Width - 10
             Me.ShowInTaskbar = False
         Else

@@ -20,15 +20,11 @@ Public Module Child
         modMain.main()
     End Sub
 
-    Private Function TrayIcon() As NotifyIcon
-        Return CType(GetType(frmMain).GetField("_notifyicon", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(MainForm), NotifyIcon)
-    End Function
-
     Private Sub Play(ByVal scenario As String)
         Select Case scenario
             Case "hidden"
                 Console.WriteLine("left {0} width {1} taskbar {2} tray {3}", MainForm.Left, MainForm.Width, MainForm.ShowInTaskbar, TrayIcon.Visible)
-                End
+                EndSoon()
             Case "stay"
                 Console.WriteLine("ready")
             Case "exit"
@@ -56,8 +52,15 @@ Public Module Child
                 MainForm.lstToDo.Items(1).Selected = True
                 Answers.Enqueue(Press("Yes"))
                 MainForm.mnuDeleteToDo.PerformClick()
-                End
+                EndSoon()
         End Select
+    End Sub
+
+    ''' <summary>Ends the process once the dialogs answered have closed.</summary>
+    Private Sub EndSoon()
+        Dim later As New Windows.Forms.Timer With {.Interval = 500}
+        AddHandler later.Tick, Sub() Diagnostics.Process.GetCurrentProcess.Kill()
+        later.Start()
     End Sub
 
 End Module

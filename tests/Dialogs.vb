@@ -9,7 +9,7 @@ Public Module Dialogs
 
     ''' <summary>The answers for the next dialogs, in order; each gets the dialog's form.</summary>
     Public ReadOnly Answers As New Queue(Of Action(Of Form))
-    ''' <summary>The text of each dialog met: a message box's message, else the form's type.</summary>
+    ''' <summary>Each dialog met: a message box's message, an error's first line, else the form's type.</summary>
     Public ReadOnly Seen As New List(Of String)
 
     ''' <summary>Prints each dialog met, for a test that reads another process.</summary>
@@ -61,14 +61,27 @@ Public Module Dialogs
             If f.Modal AndAlso f.Visible AndAlso Not Met.Contains(f) Then
                 Met.Add(f)
                 Dim message = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                Seen.Add(If(message Is Nothing, f.GetType.Name, CStr(message.GetValue(f))))
+                If message IsNot Nothing Then
+                    Seen.Add(CStr(message.GetValue(f)))
+                ElseIf TypeOf f Is frmError Then
+                    Seen.Add("frmError: " & CType(f, frmError).TextBox1.Lines(0))
+                Else
+                    Seen.Add(f.GetType.Name)
+                End If
                 If Echo Then Console.WriteLine("dialog: " & Seen.Last)
                 If Answers.Count = 0 Then
                     Seen.Add("unexpected")
                     f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
                 Else
                     Dim answer = Answers.Dequeue()
-                    f.BeginInvoke(New MethodInvoker(Sub() answer(f)))
+                    f.BeginInvoke(New MethodInvoker(Sub()
+                                                        Try
+                                                            answer(f)
+                                                        Catch ex As Exception
+                                                            Seen.Add("answer failed: " & ex.Message)
+                                                            f.Close()
+                                                        End Try
+                                                    End Sub))
                 End If
                 Exit Sub
             End If
@@ -139,6 +152,15 @@ Public Module Dialogs
             End Using
         End Using
         Return rows
+    End Function
+
+    ''' <summary>Raises a control's event as Windows does, through its own On... method.</summary>
+    Public Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
+        target.GetType.GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType}, Nothing).Invoke(target, {e})
+    End Sub
+
+    Public Function TrayIcon() As NotifyIcon
+        Return CType(GetType(frmMain).GetField("_notifyicon", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(MainForm), NotifyIcon)
     End Function
 
     ''' <summary>Ticks or unticks a row as a click does, and waits out the half-second pause.</summary>

@@ -39,7 +39,7 @@ Public Class JobTests
                  Assert.Equal("Incomplete", MainForm.cboToDoView.Text)
                  Assert.Equal(-1, MainForm.cboToDoCategory.SelectedValue)
                  Assert.True(MainForm.lnkRegister.Visible)
-                 Assert.Equal(New Drawing.Size(426, 580), MainForm.Size)
+                 Assert.Equal(New Size(426, 580), MainForm.Size)
                  Assert.True(MainForm.Region.IsVisible(425, 579))
              End Sub)
     End Sub
@@ -60,6 +60,331 @@ Public Class JobTests
         Finally
             first.Kill()
         End Try
+    End Sub
+
+    Private Sub ColumnClick(ByVal column As Integer)
+        OnUI(Sub() Raise(MainForm.lstToDo, "OnColumnClick", New ColumnClickEventArgs(column)))
+    End Sub
+
+    <Fact> Public Sub Job04_BrowseByCategoryViewAndColumn()
+        Start(Tasks)
+        OnUI(Sub() MainForm.cboToDoCategory.SelectedIndex = 2)
+        Assert.Equal({"11|Register Get It Done|Today", "8|Write report|Work"}, Rows())
+        OnUI(Sub() MainForm.cboToDoView.SelectedIndex = 2)
+        Assert.Equal({"11|Register Get It Done|Today", "x9|Pay rent|Work", "8|Write report|Work"}, Rows())
+        OnUI(Sub() MainForm.cboToDoView.SelectedIndex = 1)
+        Assert.Equal({"11|Register Get It Done|Today", "x9|Pay rent|Work"}, Rows())
+        OnUI(Sub() MainForm.cboToDoCategory.SelectedIndex = 0)
+        ColumnClick(2)
+        Assert.Equal({"11|Register Get It Done|Today", "x3|Call Bob|Today", "x9|Pay rent|Work"}, Rows())
+        ColumnClick(2)
+        Assert.Equal({"11|Register Get It Done|Today", "x9|Pay rent|Work", "x3|Call Bob|Today"}, Rows())
+        ColumnClick(1)
+        Assert.Equal({"11|Register Get It Done|Today", "x3|Call Bob|Today", "x9|Pay rent|Work"}, Rows())
+    End Sub
+
+    <Fact> Public Sub Job05_SelectedRowShowsItsDetails()
+        Start(Tasks)
+        OnUI(Sub()
+                 MainForm.lstToDo.Items(1).Selected = True
+                 Assert.Equal({"Write report", "quarterly", "http://example.com"}, {MainForm.lblItem.Text, MainForm.txtDescription.Text, MainForm.txtLink.Text})
+                 Assert.True(MainForm.btnEdit.Visible)
+                 Assert.False(MainForm.lnkRegister.Visible)
+                 MainForm.lstToDo.Items(1).Selected = False
+                 Assert.False(MainForm.btnEdit.Visible)
+                 Assert.True(MainForm.lnkRegister.Visible)
+             End Sub)
+    End Sub
+
+    Private Function Fill(ByVal title As String, Optional ByVal priority As Integer = 7) As Action(Of Form)
+        Return Sub(f)
+                   With CType(f, frmAddToDo)
+                       .txtTitle.Text = title
+                       .txtDescription.Text = "two litres"
+                       .txtLink.Text = "http://shop.example"
+                       .tbPri.Value = priority
+                       .btnAction.PerformClick()
+                   End With
+               End Sub
+    End Function
+
+    Private ReadOnly Cancel As Action(Of Form) = Sub(f) CType(f, frmAddToDo).btnCancel.PerformClick()
+
+    <Fact> Public Sub Job06_AddTaskFromEachEntry()
+        Start(Tasks)
+        OnUI(Sub() MainForm.cboToDoCategory.SelectedIndex = 2)
+        Answers.Enqueue(Fill("Buy bread"))
+        OnUI(Sub() MainForm.picNewTask.PerformClick())
+        Assert.Equal({"Buy bread|two litres|7|2|http://shop.example|0"}, Query("SELECT Title, Description, Priority, Category, Link, Status FROM ToDo WHERE ID > 4"))
+        Assert.Equal({"11|Register Get It Done|Today", "8|Write report|Work", "7|Buy bread|Work"}, Rows())
+        Answers.Enqueue(Cancel) : Answers.Enqueue(Cancel) : Answers.Enqueue(Cancel) : Answers.Enqueue(Cancel)
+        OnUI(Sub()
+                 Raise(MainForm, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.N))
+                 MainForm.mnuAddToDo.PerformClick()
+                 MainForm.mnuAddTask2.PerformClick()
+                 TrayIcon.ContextMenu.MenuItems(1).PerformClick()
+             End Sub)
+        Assert.Equal(Enumerable.Repeat("frmAddToDo", 5), Seen)
+    End Sub
+
+    <Fact> Public Sub AddTask_EmptyTitleIsRefused()
+        Start()
+        Answers.Enqueue(Sub(f)
+                            CType(f, frmAddToDo).txtTitle.Text = "  "
+                            CType(f, frmAddToDo).btnAction.PerformClick()
+                            Cancel(f)
+                        End Sub)
+        Answers.Enqueue(Press("OK"))
+        OnUI(Sub() MainForm.picNewTask.PerformClick())
+        Assert.Equal({"frmAddToDo", "Please enter a 'Title' before saving task"}, Seen)
+        Assert.Empty(Query("SELECT * FROM ToDo"))
+    End Sub
+
+    <Fact> Public Sub AddTask_UnregisteredLimitIsTenStoredTasks()
+        Start(String.Concat(Enumerable.Range(1, 9).Select(Function(i) "INSERT INTO ToDo (Title, Description, Priority, Category, Link, Status) VALUES ('T" & i & "', '', 5, 1, '', '1');")))
+        Answers.Enqueue(Fill("Tenth"))
+        OnUI(Sub() MainForm.picNewTask.PerformClick())
+        Answers.Enqueue(Press("OK"))
+        Answers.Enqueue(Sub(f) CType(f, frmRegister).btnAction.PerformClick())
+        OnUI(Sub() MainForm.picNewTask.PerformClick())
+        Assert.Equal({"frmAddToDo", "You have reached your limit of Tasks (10) in the unregistered version of Get It Done Li. To get an UNLIMITED number of tasks, regsiter today!", "frmRegister"}, Seen)
+        Assert.Equal({"10"}, Query("SELECT COUNT(*) FROM ToDo"))
+    End Sub
+
+    <Fact> Public Sub Job07_EditFillsTheFormAndUpdatesTheSameRow()
+        Start(Tasks)
+        Dim shown As String() = Nothing
+        Answers.Enqueue(Sub(f)
+                            With CType(f, frmAddToDo)
+                                shown = {.txtTitle.Text, .txtDescription.Text, .txtLink.Text, CStr(.tbPri.Value), CStr(.cboCategory.SelectedValue)}
+                            End With
+                            Fill("Write summary", 4)(f)
+                        End Sub)
+        OnUI(Sub()
+                 MainForm.lstToDo.Items(1).Selected = True
+                 MainForm.btnEdit.PerformClick()
+             End Sub)
+        Assert.Equal({"Write report", "quarterly", "http://example.com", "8", "2"}, shown)
+        Assert.Equal({"2|Write summary|4|2"}, Query("SELECT ID, Title, Priority, Category FROM ToDo WHERE Title LIKE 'Write%'"))
+        Answers.Enqueue(Cancel)
+        OnUI(Sub()
+                 MainForm.lstToDo.Items(1).Selected = True
+                 MainForm.mnuEditToDo.PerformClick()
+             End Sub)
+        Assert.Equal({"frmAddToDo", "frmAddToDo"}, Seen)
+    End Sub
+
+    <Fact> Public Sub Job08_DeleteAsksFirst()
+        Start(Tasks)
+        Answers.Enqueue(Press("No"))
+        OnUI(Sub()
+                 MainForm.lstToDo.Items(2).Selected = True
+                 MainForm.mnuDeleteToDo.PerformClick()
+             End Sub)
+        Assert.Equal({"Are you sure you want to delete: Buy milk?"}, Seen)
+        Assert.Equal(3, Rows.Count)
+        Answers.Enqueue(Press("Yes"))
+        OnUI(Sub()
+                 MainForm.lstToDo.Items(2).Selected = True
+                 Raise(MainForm.lstToDo, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+             End Sub)
+        Assert.Empty(Query("SELECT * FROM ToDo WHERE Title = 'Buy milk'"))
+        Assert.Equal({"11|Register Get It Done|Today", "8|Write report|Work"}, Rows())
+        Answers.Enqueue(Press("OK"))
+        OnUI(Sub()
+                 MainForm.lstToDo.SelectedItems(0).Selected = False
+                 MainForm.mnuDeleteToDo.PerformClick()
+             End Sub)
+        Assert.Equal("You Must First Select A Task To Delete", Seen.Last)
+    End Sub
+
+    <Fact> Public Sub Job10_RegisterRowCannotBeTickedEditedOrDeleted()
+        Start()
+        Dim closeRegister As Action(Of Form) = Sub(f) CType(f, frmRegister).btnAction.PerformClick()
+        Answers.Enqueue(closeRegister)
+        Tick(0, True)
+        Assert.Equal({"11|Register Get It Done|Today"}, Rows())
+        Answers.Enqueue(Press("OK")) : Answers.Enqueue(closeRegister)
+        Answers.Enqueue(Press("OK")) : Answers.Enqueue(closeRegister)
+        OnUI(Sub()
+                 MainForm.lstToDo.Items(0).Selected = True
+                 MainForm.mnuEditToDo.PerformClick()
+                 MainForm.lstToDo.Items(0).Selected = True
+                 MainForm.mnuDeleteToDo.PerformClick()
+             End Sub)
+        Assert.Equal({"frmRegister",
+                      "You cannot edit this task. Once you register your copy of Get It Done, it will be automatically deleted", "frmRegister",
+                      "You cannot delete this item. Once you register your copy of Get It Done, it will be automatically deleted", "frmRegister"}, Seen)
+        Assert.False(Options.Registered)
+    End Sub
+
+    <Fact> Public Sub Job11_LinksThatCannotLaunchSayTheirOwnMessage()
+        Start(Tasks)
+        Answers.Enqueue(Press("OK")) : Answers.Enqueue(Press("OK"))
+        OnUI(Sub()
+                 MainForm.lstToDo.Items(1).Selected = True
+                 Raise(MainForm.btnGo, "OnClick", EventArgs.Empty)
+                 Raise(MainForm.txtLink, "OnKeyPress", New KeyPressEventArgs(Chr(13)))
+             End Sub)
+        Answers.Enqueue(Sub(f)
+                            Raise(CType(f, frmAbout).lnkMail, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
+                            CType(f, frmAbout).btnAction.PerformClick()
+                        End Sub)
+        Answers.Enqueue(Press("OK"))
+        OnUI(Sub() MainForm.picAbout.PerformClick())
+        Answers.Enqueue(Sub(f)
+                            Raise(CType(f, frmRegister).lnkRegister, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
+                            CType(f, frmRegister).btnAction.PerformClick()
+                        End Sub)
+        Answers.Enqueue(Press("OK"))
+        OnUI(Sub() Raise(MainForm.lnkRegister, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing)))
+        Dim failed = "Error launching browser. Make sure http://example.com is not a valid Link!" & vbNewLine & vbNewLine & "Make sure it is in the format: ""http://www.zaltetor.com"""
+        Assert.Equal({failed, failed, "frmAbout", "Unable to load default mail client", "frmRegister", "frmError: Error in: frmRegister::lnkRegister"}, Seen)
+    End Sub
+
+    ''' <summary>Opens Options, lets work act on it, then presses its OK button.</summary>
+    Private Sub InOptions(ByVal work As Action(Of frmOptions), ByVal ParamArray inner As Action(Of Form)())
+        Answers.Enqueue(Sub(f)
+                            work(CType(f, frmOptions))
+                            CType(f, frmOptions).btnOK.PerformClick()
+                        End Sub)
+        For Each answer In inner
+            Answers.Enqueue(answer)
+        Next
+        OnUI(Sub() MainForm.picOptions.PerformClick())
+    End Sub
+
+    <Fact> Public Sub Job12_SoundOffIsStoredAndSendsNoSound()
+        Start()
+        InOptions(Sub(f) f.chkSound.Checked = False)
+        Assert.False(Options.Sound)
+        Assert.Equal({"0"}, Query("SELECT Sound FROM Options"))
+        Dim sounds = RunChild("sound").StandardOutput.ReadToEnd
+        Assert.Contains("dialog: Are you sure you want to delete: Sound check?", sounds)
+        Assert.Contains("Close all", sounds)
+        Assert.DoesNotContain("Open", sounds)
+        Assert.DoesNotContain("Play", sounds)
+    End Sub
+
+    <Fact> Public Sub Job13_DefaultCategoryIsStoredAndUsedAtNextStart()
+        Start(Tasks)
+        InOptions(Sub(f) f.cboCategory.SelectedIndex = 2)
+        Assert.Equal({"2"}, Query("SELECT CategoryID FROM Options"))
+        Start(fresh:=False)
+        OnUI(Sub() Assert.Equal(2, MainForm.cboToDoCategory.SelectedValue))
+        Assert.Equal({"11|Register Get It Done|Today", "8|Write report|Work"}, Rows())
+    End Sub
+
+    <Fact> Public Sub Job14_HideModeDecidesTrayIconAndHideButton()
+        Start()
+        InOptions(Sub(f) f.cboHide.SelectedIndex = 1)
+        Assert.Equal({"3"}, Query("SELECT ShowInTask FROM Options"))
+        OnUI(Sub()
+                 Assert.False(TrayIcon.Visible)
+                 MainForm.picMinimize.PerformClick()
+             End Sub)
+        Threading.Thread.Sleep(500)
+        OnUI(Sub() Assert.Equal(FormWindowState.Minimized, MainForm.WindowState))
+        InOptions(Sub(f) f.cboHide.SelectedIndex = 0)
+        Assert.Equal({"1"}, Query("SELECT ShowInTask FROM Options"))
+        OnUI(Sub() Assert.True(TrayIcon.Visible))
+    End Sub
+
+    <Fact> Public Sub Job22_HideToTrayOrTaskbarAndShowAgain()
+        Start()
+        Dim place As Point
+        OnUI(Sub()
+                 place = MainForm.Location
+                 MainForm.picMinimize.PerformClick()
+                 Assert.Equal(-MainForm.Width - 10, MainForm.Left)
+                 Assert.False(MainForm.ShowInTaskbar)
+                 GetType(frmMain).GetMethod("notifyicon_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainForm, {Nothing, Nothing})
+                 Assert.Equal(place, MainForm.Location)
+                 Assert.True(MainForm.ShowInTaskbar)
+                 MainForm.picMinimize.PerformClick()
+                 TrayIcon.ContextMenu.MenuItems(0).PerformClick()
+                 Assert.Equal(place, MainForm.Location)
+             End Sub)
+        InOptions(Sub(f) f.cboHide.SelectedIndex = 2)
+        OnUI(Sub() MainForm.picMinimize.PerformClick())
+        Threading.Thread.Sleep(500)
+        OnUI(Sub()
+                 Assert.Equal(FormWindowState.Minimized, MainForm.WindowState)
+                 GetType(frmMain).GetMethod("notifyicon_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainForm, {Nothing, Nothing})
+             End Sub)
+        Threading.Thread.Sleep(500)
+        OnUI(Sub() Assert.Equal(FormWindowState.Normal, MainForm.WindowState))
+    End Sub
+
+    Private Function RunValue() As Object
+        Return Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run").GetValue("GetItDone")
+    End Function
+
+    <Fact> Public Sub Job15_StartWithSystemWritesAndRemovesRunValue()
+        Start()
+        InOptions(Sub(f) f.cboStartUp.SelectedIndex = 2)
+        Assert.Equal("""" & Application.ExecutablePath & """ 2", RunValue)
+        Assert.Equal({"2"}, Query("SELECT StartUp FROM Options"))
+        InOptions(Sub(f) f.cboStartUp.SelectedIndex = 1)
+        Assert.Equal("""" & Application.ExecutablePath & """ 1", RunValue)
+        InOptions(Sub(f) f.cboStartUp.SelectedIndex = 0)
+        Assert.Null(RunValue)
+        Assert.Equal({"0"}, Query("SELECT StartUp FROM Options"))
+    End Sub
+
+    <Fact> Public Sub Job16_CategoriesAddAndRename()
+        Start()
+        InOptions(Sub(f)
+                      f.btnAdd.PerformClick()
+                      f.btnAdd.PerformClick()
+                      f.btnAdd.PerformClick()
+                      f.lstCategory.SelectedIndex = 0
+                      f.btnEdit.PerformClick()
+                      f.lstCategory.SelectedIndex = -1
+                      f.btnEdit.PerformClick()
+                  End Sub, Type("Home"), Type(New String("x"c, 70)), Type(""), Type("House"), Press("OK"))
+        Assert.Equal({"Today", "House", New String("x"c, 59)}, Query("SELECT Name FROM Categories ORDER BY ID"))
+        Assert.Equal("You must select a category to rename", Seen.Last)
+        OnUI(Sub() Assert.Equal(4, MainForm.cboToDoCategory.Items.Count))
+    End Sub
+
+    <Fact> Public Sub Job17_CategoriesDeleteEmptyMovedAndLast()
+        Start(Tasks & "INSERT INTO Categories (Name) VALUES ('Empty'); UPDATE Options SET CategoryID = 3;")
+        InOptions(Sub(f)
+                      f.lstCategory.SelectedIndex = 0
+                      f.btnDelete.PerformClick()
+                      f.lstCategory.SelectedIndex = 1
+                      f.btnDelete.PerformClick()
+                      f.lstCategory.SelectedIndex = 0
+                      f.btnDelete.PerformClick()
+                  End Sub, Press("Yes"), Sub(f)
+                                             CType(f, frmTransfer).cboCategory.SelectedIndex = 0
+                                             CType(f, frmTransfer).btnAction.PerformClick()
+                                         End Sub, Press("OK"))
+        Assert.Equal({"frmOptions", "Are you sure you want to delete category: Empty", "frmTransfer", "You may not delete all categories. You must keep at least one."}, Seen)
+        Assert.Equal({"1|Today"}, Query("SELECT ID, Name FROM Categories"))
+        Assert.Equal({"1|4"}, Query("SELECT DISTINCT Category, COUNT(*) FROM ToDo"))
+        Assert.Equal(-1, Options.Category)
+        Assert.Equal({"-1"}, Query("SELECT CategoryID FROM Options"))
+    End Sub
+
+    <Fact> Public Sub DeleteCategory_DeleteAllItemsRemovesItsTasks()
+        Start(Tasks & "UPDATE Options SET CategoryID = 2;")
+        Dim targets As String() = Nothing
+        InOptions(Sub(f)
+                      f.lstCategory.SelectedIndex = 1
+                      f.btnDelete.PerformClick()
+                  End Sub, Sub(f)
+                               With CType(f, frmTransfer)
+                                   targets = .cboCategory.Items.Cast(Of ListItem).Select(Function(i) i.Text).ToArray
+                                   .cboCategory.SelectedIndex = 1
+                                   .btnAction.PerformClick()
+                               End With
+                           End Sub)
+        Assert.Equal({"Today", "* Delete All Items *"}, targets)
+        Assert.Equal({"Buy milk", "Call Bob"}, Query("SELECT Title FROM ToDo ORDER BY ID"))
+        Assert.Equal({"Today"}, Query("SELECT Name FROM Categories"))
+        Assert.Equal({"-1"}, Query("SELECT CategoryID FROM Options"))
     End Sub
 
     <Fact> Public Sub Job09_TickStoresStatusAndRowLeavesIncompleteView()
