@@ -56,10 +56,18 @@ Public Module Child
         End Select
     End Sub
 
-    ''' <summary>Ends the process once the dialogs answered have closed.</summary>
+    Private Declare Function fflush Lib "libc.so.6" (ByVal stream As IntPtr) As Integer
+
+    ''' <summary>
+    ''' Ends the process once the dialogs answered have closed, with the sound commands written out
+    ''' and without the finalizers that Mono's shutdown trips over.
+    ''' </summary>
     Private Sub EndSoon()
         Dim later As New Windows.Forms.Timer With {.Interval = 500}
-        AddHandler later.Tick, Sub() Diagnostics.Process.GetCurrentProcess.Kill()
+        AddHandler later.Tick, Sub()
+                                   fflush(IntPtr.Zero)
+                                   Diagnostics.Process.GetCurrentProcess.Kill()
+                               End Sub
         later.Start()
     End Sub
 

@@ -387,6 +387,168 @@ Public Class JobTests
         Assert.Equal({"-1"}, Query("SELECT CategoryID FROM Options"))
     End Sub
 
+    ''' <summary>The PDF files that the PDF printer has written so far.</summary>
+    Private Function Printed() As Integer
+        Dim folder = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Return If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder, "*.pdf").Length, 0)
+    End Function
+
+    ''' <summary>Waits until the printer has written one more PDF than before.</summary>
+    Private Sub AssertPrinted(ByVal before As Integer)
+        Dim until = Now.AddSeconds(60)
+        Do While Printed() = before AndAlso Now < until
+            Threading.Thread.Sleep(500)
+        Loop
+        Assert.Equal(before + 1, Printed)
+    End Sub
+
+    <Fact> Public Sub Job18_PrintListStartsOnMainViewAndPrintsAlignedLines()
+        Start(Tasks & "INSERT INTO Categories (Name) VALUES ('Long category name for printing');" &
+              "INSERT INTO ToDo (Title, Description, Priority, Category, Link, Status) VALUES ('Plan trip', 'by train', 10, 3, 'http://rail.example', '0');")
+        OnUI(Sub() MainForm.cboToDoView.SelectedIndex = 2)
+        ColumnClick(2)
+        Dim opened As Integer() = Nothing
+        Dim form As frmPrint = Nothing
+        Dim text As String = Nothing
+        Answers.Enqueue(Sub(f)
+                            form = CType(f, frmPrint)
+                            opened = {form.cboCategory.SelectedIndex, form.cboShow.SelectedIndex, form.cboSort.SelectedIndex}
+                            form.chkLink.Checked = True
+                            form.chkDescriptions.Checked = True
+                            form.btnOK.PerformClick()
+                        End Sub)
+        Answers.Enqueue(Sub(f)
+                            text = form.txtPrint.Text
+                            Press("OK")(f)
+                        End Sub)
+        Dim before = Printed()
+        OnUI(Sub() MainForm.mnuPrint2.PerformClick())
+        Assert.Equal({0, 2, 4}, opened)
+        Assert.Equal(String.Join(vbNewLine, {
+            "THIS COPY OF GET IT DONE IS NOT REGISTERED!", "PLEASE REGISTER TODAY!", "",
+            "Get It Done v2.1", "", "  To-Do List", "",
+            "Status Pri Category                  Task",
+            "------ --- ------------------------- ------------------------------", "",
+            " [ ]    5  Today                     Buy milk", "Description: two litres", "",
+            " [X]    3  Today                     Call Bob", "",
+            " [X]    9  Work                      Pay rent", "",
+            " [ ]   10  Long category name for... Plan trip", "Link: http://rail.example", "Description: by train", "",
+            " [ ]    8  Work                      Write report", "Link: http://example.com", "Description: quarterly", "",
+            "------ --- ------------------------- ------------------------------", "", "", "", "Printed: "}), text.Substring(0, text.IndexOf("Printed: ") + 9))
+        AssertPrinted(before)
+    End Sub
+
+    <Fact> Public Sub Job19_AboutShowsRegistrationState()
+        Start()
+        Dim state As Boolean() = Nothing
+        Answers.Enqueue(Sub(f)
+                            With CType(f, frmAbout)
+                                state = {.lblRegistered.Visible, .picRegister.Visible, .lblRegTo.Visible, .lblRegNum.Visible, .lnkMail.Visible}
+                                Raise(.lnkCopyright, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
+                                .picRegister.PerformClick()
+                                .btnAction.PerformClick()
+                            End With
+                        End Sub)
+        Answers.Enqueue(Press("OK"))
+        Answers.Enqueue(Sub(f) CType(f, frmRegister).btnAction.PerformClick())
+        OnUI(Sub() MainForm.picAbout.PerformClick())
+        Assert.Equal({True, True, False, False, True}, state)
+        Assert.Equal({"frmAbout", "Warning: This computer program is protected by copyright law and international treaties. Unauthorized reproduction or distribution of this program, or any portion of it, may result in civil and criminal penalties.", "frmRegister"}, Seen)
+    End Sub
+
+    <Fact> Public Sub Job20_RegisterRefusesCodesOfWrongFormOrPastDate()
+        Start()
+        Dim enabled As New List(Of Boolean)
+        Answers.Enqueue(Sub(f)
+                            With CType(f, frmRegister)
+                                For Each code In {"", "0120701", "XXXXXXX-XXXX-XXXX", "0120701-1234-1234"}
+                                    .TextBox1.Text = code
+                                    enabled.Add(.btnUnlock.Enabled)
+                                Next
+                                For Each code In {"1120701-0000-0311", "0121701-0000-0311", "0120601-0000-0311"}
+                                    .TextBox1.Text = code
+                                    .btnUnlock.PerformClick()
+                                Next
+                                .TextBox1.Text = "0120701-0000-0311"
+                                .btnUnlock.PerformClick()
+                            End With
+                        End Sub)
+        Dim invalid = "Your registration code is either invalid or expired. Please contact Zaltetor Software: 'support@zaltetor.example'"
+        Answers.Enqueue(Press("OK")) : Answers.Enqueue(Press("OK")) : Answers.Enqueue(Press("OK")) : Answers.Enqueue(Press("OK"))
+        OnUI(Sub() Raise(MainForm.lnkRegister, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing)))
+        Assert.Equal({False, False, False, True}, enabled)
+        Assert.Equal({"frmRegister", invalid, invalid, invalid}, Seen.Take(4))
+        Assert.StartsWith("frmError: Error in: frmRegister::Unlock", Seen(4))
+        Assert.False(Options.Registered)
+        Assert.Equal({"0||"}, Query("SELECT Registered, RegNum, RegName FROM Options"))
+    End Sub
+
+    <Fact> Public Sub Job21_RegistrationFormPrints()
+        Start()
+        Dim form As frmRegister = Nothing
+        Dim text As String = Nothing
+        Answers.Enqueue(Sub(f)
+                            form = CType(f, frmRegister)
+                            Raise(form.lnkPrintForm, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
+                            form.btnAction.PerformClick()
+                        End Sub)
+        Answers.Enqueue(Sub(f)
+                            text = form.txtPrint.Text
+                            Press("OK")(f)
+                        End Sub)
+        Dim before = Printed()
+        OnUI(Sub() Raise(MainForm.lnkRegister, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing)))
+        Assert.Contains("           GET IT DONE REGISTRATION FORM" & vbNewLine, text)
+        Assert.EndsWith("Remember, you may also register online." & vbNewLine & "http://www.zaltetor.example", text)
+        AssertPrinted(before)
+    End Sub
+
+    <Fact> Public Sub Job24_ErrorNotFatalOnlyClosesTheDialog()
+        Start()
+        Dim shown As Object() = Nothing
+        Answers.Enqueue(Sub(f)
+                            With CType(f, frmError)
+                                shown = {.TextBox1.Text, .Label2.Visible, .btnExit.Text}
+                                .btnExit.PerformClick()
+                            End With
+                        End Sub)
+        OnUI(Sub() ThrowError("Test failure", False))
+        Assert.Equal({"Test failure" & vbCrLf & vbCrLf & "Version: 2.1", False, "OK"}, shown)
+        OnUI(Sub() Assert.True(MainForm.Visible))
+        Dim p = RunChild("fatal")
+        Assert.Equal({"dialog: frmError: Test failure"}, Said(p))
+    End Sub
+
+    <Fact> Public Sub Job25_SoundsReachTheSoundStandIn()
+        Start()
+        Dim sounds = RunChild("sound").StandardOutput.ReadToEnd
+        Assert.Contains("dialog: Are you sure you want to delete: Sound check?", sounds)
+        For Each file In {"Click.wav", "beep.wav", "delete.wav"}
+            Assert.Contains("Open """ & Application.StartupPath & "\" & file & """ Type Waveaudio Alias MedAls", sounds)
+        Next
+        Assert.Contains("Play MedAls", sounds)
+    End Sub
+
+    <Fact> Public Sub Job26_DraggingMovesTheWindows()
+        Start()
+        Dim moved As Point
+        Answers.Enqueue(Sub(f)
+                            Dim place = f.Location
+                            Raise(f, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
+                            Raise(f, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 15, 12, 0))
+                            moved = New Point(f.Left - place.X, f.Top - place.Y)
+                            CType(f, frmAbout).btnAction.PerformClick()
+                        End Sub)
+        OnUI(Sub()
+                 Dim place = MainForm.Location
+                 Raise(MainForm, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 50, 20, 0))
+                 Raise(MainForm, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 60, 25, 0))
+                 Assert.Equal(New Point(place.X + 10, place.Y + 5), MainForm.Location)
+                 MainForm.picAbout.PerformClick()
+             End Sub)
+        Assert.Equal(New Point(5, 2), moved)
+    End Sub
+
     <Fact> Public Sub Job09_TickStoresStatusAndRowLeavesIncompleteView()
         Start(Tasks)
         Tick(1, True)
