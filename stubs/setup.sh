@@ -5,6 +5,7 @@ export FONTCONFIG_FILE="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)/fonts.conf
 mkdir -p ~/.mono/registry/CurrentUser/software/microsoft/windows/currentversion/run
 # The printer: CUPS with a PDF queue, whose pages land in ~/PDF.
 pgrep -x cupsd >/dev/null || cupsd
+for i in 1 2 3 4 5 6 7 8 9 10; do lpstat -r >/dev/null 2>&1 && break; sleep 1; done
 lpstat -p PDF >/dev/null 2>&1 || { lpadmin -p PDF -v cups-pdf:/ -E -P /usr/share/ppd/cups-pdf/CUPS-PDF_opt.ppd 2>/dev/null && lpadmin -d PDF; }
 # Mono under another name: Mono names other processes after the binary they run.
 host_process() { [ -x "$1" ] || ln -f "$(readlink -f "$(command -v mono)")" "$1" 2>/dev/null || cp "$(readlink -f "$(command -v mono)")" "$1"; }

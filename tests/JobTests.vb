@@ -14,16 +14,15 @@ Public Class JobTests
 
     ''' <summary>Runs the test exe as the program, playing a scenario of Child; returns what it printed.</summary>
     Private Function RunChild(ByVal scenario As String, Optional ByVal args As String = "", Optional ByVal wait As Boolean = True) As Process
-        Dim host As String = IO.Path.Combine(Application.StartupPath, "GetItDone.Tests")
-        If Not IO.File.Exists(host) Then IO.File.Copy(Process.GetCurrentProcess.MainModule.FileName, host)
-        Dim info As New ProcessStartInfo("chmod", "+x """ & host & """")
-        Process.Start(info).WaitForExit()
-        info = New ProcessStartInfo(host, """" & IO.Path.Combine(Application.StartupPath, "GetItDone.Tests.exe") & """ " & args)
+        Dim info As New ProcessStartInfo(IO.Path.Combine(Application.StartupPath, "GetItDone.Tests"), """" & IO.Path.Combine(Application.StartupPath, "GetItDone.Tests.exe") & """ " & args)
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
         info.EnvironmentVariables("SCENARIO") = scenario
         Dim p As Process = Process.Start(info)
-        If wait Then Assert.True(p.WaitForExit(60000), scenario & " did not end")
+        If wait AndAlso Not p.WaitForExit(60000) Then
+            p.Kill()
+            Assert.True(False, scenario & " did not end: " & p.StandardOutput.ReadToEnd)
+        End If
         Return p
     End Function
 
@@ -54,6 +53,8 @@ Public Class JobTests
         Dim first = RunChild("stay", wait:=False)
         Try
             Assert.Equal("ready", first.StandardOutput.ReadLine)
+            ' Mono writes its registry, with the flag the first copy set, three seconds after a change.
+            Threading.Thread.Sleep(4000)
             Dim second = RunChild("")
             Assert.StartsWith("dialog: Get It Done is already running!", Said(second)(0))
             Assert.False(first.HasExited)
