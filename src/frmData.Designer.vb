@@ -60,7 +60,7 @@ Partial Class frmData
         Me.ClientSize = New System.Drawing.Size(374, 136)
         Me.ControlBox = False
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnCancel, Me.btnDone, Me.Label1})
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "frmData"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Data Access Components"

@@ -70,7 +70,7 @@ Partial Class frmError
         Me.ClientSize = New System.Drawing.Size(374, 266)
         Me.ControlBox = False
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnExit, Me.Label2, Me.TextBox1, Me.Label1})
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "frmError"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Get It Done Error"
