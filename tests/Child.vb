@@ -40,6 +40,10 @@ Public Module Child
                                           nag.btnClose.PerformClick()
                                       End Sub
                 poll.Start()
+            Case "nag register"
+                Answers.Enqueue(Sub(f) CType(f, frmRegister).btnAction.PerformClick())
+                MainForm.picEXIT.PerformClick()
+                Raise(Application.OpenForms.OfType(Of frmNag).First.lnkRegisterNow, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing))
             Case "fatal"
                 Answers.Enqueue(Press("Exit"))
                 ThrowError("Test failure", True)

@@ -565,6 +565,7 @@ Public Class JobTests
         Dim p = RunChild("exit")
         Assert.Equal({"tray False nag closable False", "strip gone"}, Said(p))
         Assert.Equal("0", Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Get It Done").GetValue("GID"))
+        Assert.Equal({"dialog: frmRegister"}, Said(RunChild("nag register")))
     End Sub
 
 End Class
