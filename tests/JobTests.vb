@@ -550,6 +550,24 @@ Public Class JobTests
         Assert.Equal(New Point(5, 2), moved)
     End Sub
 
+    <Fact> Public Sub Clipping_ShapeLeavesOutOnlyTheKeyColour()
+        Dim art As New Bitmap(4, 2)
+        Using g = Graphics.FromImage(art)
+            g.Clear(Color.White)
+        End Using
+        art.SetPixel(1, 0, Color.Magenta)
+        Dim clip As New Clipping
+        Dim shape As Region = Nothing
+        Dim form As New Form With {.FormBorderStyle = FormBorderStyle.None}
+        clip.ScanBitmap(art)
+        clip.SetFormScannedBitmapSize(form)
+        clip.ApplyScannedBitmap(art)
+        clip.ApplyScannedBitmapRegion(shape)
+        Assert.Equal(New Size(4, 2), form.Size)
+        Assert.Equal({True, False, True, True, True}, {shape.IsVisible(0, 0), shape.IsVisible(1, 0), shape.IsVisible(2, 0), shape.IsVisible(3, 0), shape.IsVisible(1, 1)})
+        Assert.Equal(0, art.GetPixel(1, 0).A)
+    End Sub
+
     <Fact> Public Sub Job09_TickStoresStatusAndRowLeavesIncompleteView()
         Start(Tasks)
         Tick(1, True)
