@@ -141,7 +141,8 @@ Public Class frmMain
                 Exit Sub
             End If
             ' This test comes before the Refreshing guard, so the register row is forced back to
-            ' unchecked in every state. Setting e.NewValue is what cancels the check.
+            ' unchecked in every state. Setting e.NewValue cancels the check inside the event; on the
+            ' later call the register dialog's reload has already rebuilt the row unchecked.
             If Tasks(e.Index).Priority = 11 Then
                 lnkRegister_LinkClicked(Nothing, Nothing)
                 lstToDo.Items(e.Index).Checked = False
