@@ -102,8 +102,8 @@ Public Module Dialogs
     End Function
 
     Private Function Buttons(ByVal parent As Control) As IEnumerable(Of Button)
-        Dim message = parent.GetType.GetField("buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        If message IsNot Nothing Then Return CType(message.GetValue(parent), Button()).Where(Function(b) b IsNot Nothing)
+        Dim boxButtons = parent.GetType.GetField("buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If boxButtons IsNot Nothing Then Return CType(boxButtons.GetValue(parent), Button()).Where(Function(b) b IsNot Nothing)
         Return parent.Controls.OfType(Of Button).Concat(parent.Controls.Cast(Of Control).SelectMany(Function(c) Buttons(c)))
     End Function
 

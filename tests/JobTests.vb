@@ -294,12 +294,13 @@ Public Class JobTests
     <Fact> Public Sub Job22_HideToTrayOrTaskbarAndShowAgain()
         Start()
         Dim place As Point
+        Dim trayClick As Action = Sub() GetType(frmMain).GetMethod("notifyicon_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainForm, {Nothing, Nothing})
         OnUI(Sub()
                  place = MainForm.Location
                  MainForm.picMinimize.PerformClick()
                  Assert.Equal(-MainForm.Width - 10, MainForm.Left)
                  Assert.False(MainForm.ShowInTaskbar)
-                 GetType(frmMain).GetMethod("notifyicon_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainForm, {Nothing, Nothing})
+                 trayClick()
                  Assert.Equal(place, MainForm.Location)
                  Assert.True(MainForm.ShowInTaskbar)
                  MainForm.picMinimize.PerformClick()
@@ -311,7 +312,7 @@ Public Class JobTests
         Threading.Thread.Sleep(500)
         OnUI(Sub()
                  Assert.Equal(FormWindowState.Minimized, MainForm.WindowState)
-                 GetType(frmMain).GetMethod("notifyicon_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainForm, {Nothing, Nothing})
+                 trayClick()
              End Sub)
         Threading.Thread.Sleep(500)
         OnUI(Sub() Assert.Equal(FormWindowState.Normal, MainForm.WindowState))
