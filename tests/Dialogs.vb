@@ -36,13 +36,25 @@ Public Module Dialogs
             ready.WaitOne()
         End If
         Dim failure As Exception = Nothing
-        Pump.Invoke(New MethodInvoker(Sub()
-                                          Try
-                                              work()
-                                          Catch ex As Exception
-                                              failure = ex
-                                          End Try
-                                      End Sub))
+        Dim done = Pump.BeginInvoke(New MethodInvoker(Sub()
+                                                          Try
+                                                              work()
+                                                          Catch ex As Exception
+                                                              failure = ex
+                                                          End Try
+                                                      End Sub))
+        If Not done.AsyncWaitHandle.WaitOne(30000) Then
+            ' A dialog still open: end it and those under it, so that the next tests run.
+            Dim open As New List(Of String)
+            Pump.BeginInvoke(New MethodInvoker(Sub()
+                                                   For Each f In Application.OpenForms.Cast(Of Form).Where(Function(d) d.Modal AndAlso d.Visible).Reverse.ToList()
+                                                       open.Add(Named(f))
+                                                       f.DialogResult = DialogResult.Cancel
+                                                   Next
+                                               End Sub))
+            done.AsyncWaitHandle.WaitOne(10000)
+            Throw New TimeoutException("Left open: " & String.Join(", ", open))
+        End If
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
@@ -59,15 +71,14 @@ Public Module Dialogs
     Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.Modal AndAlso f.Visible AndAlso Not Met.Contains(f) Then
-                Met.Add(f)
-                Dim message = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                If message IsNot Nothing Then
-                    Seen.Add(CStr(message.GetValue(f)))
-                ElseIf TypeOf f Is frmError Then
-                    Seen.Add("frmError: " & CType(f, frmError).TextBox1.Lines(0))
-                Else
-                    Seen.Add(f.GetType.Name)
+                ' Mono's Form.Close does nothing while another modal dialog is the active form.
+                Dim active = Form.ActiveForm
+                If active IsNot Nothing AndAlso active IsNot f AndAlso active.Modal Then
+                    f.Activate()
+                    Exit Sub
                 End If
+                Met.Add(f)
+                Seen.Add(Named(f))
                 If Echo Then Console.WriteLine("dialog: " & Seen.Last)
                 If Answers.Count = 0 Then
                     Seen.Add("unexpected")
@@ -87,6 +98,14 @@ Public Module Dialogs
             End If
         Next
     End Sub
+
+    ''' <summary>A message box's message, an error's first line, else the form's type.</summary>
+    Private Function Named(ByVal f As Form) As String
+        Dim message = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If message IsNot Nothing Then Return CStr(message.GetValue(f))
+        If TypeOf f Is frmError Then Return "frmError: " & CType(f, frmError).TextBox1.Lines(0)
+        Return f.GetType.Name
+    End Function
 
     ''' <summary>An answer that clicks the dialog's button of that text.</summary>
     Public Function Press(ByVal text As String) As Action(Of Form)
