@@ -589,7 +589,12 @@ Public Class frmMain
     End Sub
 
     Dim ClsClip1 As New Get_It_Done.Clipping
+    Dim Loaded As Boolean
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        ' Loads once, as on .NET: Mono calls OnLoad again each time the window is made anew for a
+        ' ShowInTaskbar change, and that would hide a window started hidden again.
+        If Loaded Then Exit Sub
+        Loaded = True
         Try
             ' The window stays hidden while the about form serves as a splash screen during
             ' Initialize.
@@ -675,8 +680,10 @@ Public Class frmMain
             ttLstToDo.SetToolTip(cboToDoView, "View complete/incomplete tasks or both!")
             Me.Cursor = Cursors.Default
             If IsStartUp Then
-                ' Keeps the place set below rather than centring the window once it has loaded.
+                ' Keeps the place set below rather than centring the window once it has loaded. The
+                ' place it comes back to is the centre, where a normal start puts it.
                 Me.StartPosition = FormStartPosition.Manual
+                Me.CenterToScreen()
                 Me.curSpot = Me.Location
                 ' Hides the window by moving it past the left edge of the screen. With a width of
                 ' 432, Left becomes -442. notifyicon_Click treats Left below -30 as hidden.
@@ -908,7 +915,9 @@ Public Class frmMain
     End Class
 
 
-    Private Sub notifyicon_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles notifyicon.Click
+    Private Sub notifyicon_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles notifyicon.MouseClick
+        ' A right click opens the tray menu, and its click ends after the menu's choice is done.
+        If e.Button = MouseButtons.Right Then Exit Sub
         If Me.Visible Then
             ' Shows the window when it is minimized or off screen. Otherwise it hides it the same
             ' way the hide button does.

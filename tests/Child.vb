@@ -24,6 +24,8 @@ Public Module Child
         Select Case scenario
             Case "hidden"
                 Console.WriteLine("left {0} width {1} taskbar {2} tray {3}", MainForm.Left, MainForm.Width, MainForm.ShowInTaskbar, TrayIcon.Visible)
+                TrayClick()
+                Console.WriteLine("shown at {0} taskbar {1}", MainForm.Location, MainForm.ShowInTaskbar)
                 EndSoon()
             Case "stay"
                 Console.WriteLine("ready")

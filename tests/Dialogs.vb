@@ -182,6 +182,11 @@ Public Module Dialogs
         Return CType(GetType(frmMain).GetField("_notifyicon", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(MainForm), NotifyIcon)
     End Function
 
+    ''' <summary>A click on the tray icon.</summary>
+    Public Sub TrayClick(Optional ByVal button As MouseButtons = MouseButtons.Left)
+        GetType(frmMain).GetMethod("notifyicon_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainForm, {Nothing, New MouseEventArgs(button, 1, 0, 0, 0)})
+    End Sub
+
     ''' <summary>Ticks or unticks a row as a click does, and waits out the half-second pause.</summary>
     Public Sub Tick(ByVal row As Integer, ByVal value As Boolean)
         OnUI(Sub() MainForm.lstToDo.Items(row).Checked = value)

@@ -44,8 +44,11 @@ Public Class JobTests
     End Sub
 
     <Fact> Public Sub Job02_StartHiddenWithArgument2()
+        Start()
+        Dim place As Point
+        OnUI(Sub() place = MainForm.Location)
         Dim p = RunChild("hidden", "2")
-        Assert.Equal({"left -436 width 426 taskbar False tray True"}, Said(p))
+        Assert.Equal({"left -436 width 426 taskbar False tray True", "shown at " & place.ToString & " taskbar True"}, Said(p))
     End Sub
 
     <Fact> Public Sub Job03_SecondCopyIsRefusedAndFirstRuns()
@@ -294,17 +297,17 @@ Public Class JobTests
     <Fact> Public Sub Job22_HideToTrayOrTaskbarAndShowAgain()
         Start()
         Dim place As Point
-        Dim trayClick As Action = Sub() GetType(frmMain).GetMethod("notifyicon_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainForm, {Nothing, Nothing})
         OnUI(Sub()
                  place = MainForm.Location
                  MainForm.picMinimize.PerformClick()
                  Assert.Equal(-MainForm.Width - 10, MainForm.Left)
                  Assert.False(MainForm.ShowInTaskbar)
-                 trayClick()
+                 TrayClick()
                  Assert.Equal(place, MainForm.Location)
                  Assert.True(MainForm.ShowInTaskbar)
                  MainForm.picMinimize.PerformClick()
                  TrayIcon.ContextMenu.MenuItems(0).PerformClick()
+                 TrayClick(MouseButtons.Right)
                  Assert.Equal(place, MainForm.Location)
              End Sub)
         InOptions(Sub(f) f.cboHide.SelectedIndex = 2)
@@ -312,7 +315,7 @@ Public Class JobTests
         Threading.Thread.Sleep(500)
         OnUI(Sub()
                  Assert.Equal(FormWindowState.Minimized, MainForm.WindowState)
-                 trayClick()
+                 TrayClick()
              End Sub)
         Threading.Thread.Sleep(500)
         OnUI(Sub() Assert.Equal(FormWindowState.Normal, MainForm.WindowState))
