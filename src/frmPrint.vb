@@ -188,7 +188,8 @@ Public Class frmPrint
 
         ' Declaration section
         Static prints As Integer
-        Dim font As Font = New Font("Courier New", 10)
+        ' Sized in world units, which are points once the page unit is set below.
+        Dim font As Font = New Font("Courier New", 10, FontStyle.Regular, GraphicsUnit.World)
         Dim linesPerPage As Integer
         Dim leftMargin, topMargin, maxWidth, maxHeight As Integer
         Dim charsFilled, linesFilledPerPage As Integer
@@ -220,14 +221,16 @@ Public Class frmPrint
         ' Calculate number of lines that fit on a page
         linesPerPage = CType(maxHeight / font.Height, Integer)
 
-        ' Setup print rectangle and format
-        drawRectF = New RectangleF(leftMargin, topMargin, maxWidth, maxHeight)
+        ' Setup print rectangle and format, in points: the page settings are in hundredths of an
+        ' inch, and a point is 1/72 inch.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        drawRectF = New RectangleF(leftMargin * 0.72F, topMargin * 0.72F, maxWidth * 0.72F, maxHeight * 0.72F)
         ' LineLimit keeps only whole lines, so the count from MeasureString matches what
         ' DrawString actually draws.
         drawFormat = New StringFormat(StringFormatFlags.LineLimit)
 
         ' Print and find number of lines filled
-        e.Graphics.MeasureString(Mid(txtPrint.Text, prints + 1), font, New System.Drawing.SizeF(maxWidth, maxHeight), drawFormat, charsFilled, linesFilledPerPage)
+        e.Graphics.MeasureString(Mid(txtPrint.Text, prints + 1), font, drawRectF.Size, drawFormat, charsFilled, linesFilledPerPage)
         e.Graphics.DrawString(Mid(txtPrint.Text, prints + 1), font, Brushes.Black, drawRectF, drawFormat)
 
         ' Advancing by the measured count makes the next page start exactly where this one

@@ -162,7 +162,8 @@ Invalid:
     Private Sub pdoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles pdoc.PrintPage
         Static intCurrentChar As Integer
         Dim strFormat As StringFormat
-        Dim font As New Font("Courier New", 12)
+        'Sized in world units, which are points once the page unit is set below:
+        Dim font As New Font("Courier New", 12, FontStyle.Regular, GraphicsUnit.World)
         Dim intPrintAreaHeight, intPrintAreaWidth, printAreaLeft, printAreaTop As Integer
         Dim intLineCount, intCharsFitted As Integer
         Dim rectPrintingArea As RectangleF
@@ -182,16 +183,18 @@ Invalid:
         End If
         'Calculate how many lines fit in the printing area:
         intLineCount = CInt(intPrintAreaHeight / font.Height)
-        'Create a RectangleF structure for the printing area:
-        rectPrintingArea = New RectangleF(printAreaLeft, printAreaTop, _
-            intPrintAreaWidth, intPrintAreaHeight)
+        'Create a RectangleF structure for the printing area, in points (1/72 inch; the page
+        'settings are in hundredths of an inch):
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        rectPrintingArea = New RectangleF(printAreaLeft * 0.72F, printAreaTop * 0.72F, _
+            intPrintAreaWidth * 0.72F, intPrintAreaHeight * 0.72F)
         'Create a StringFormat object and specify MeasureTrailingSpaces:
         strFormat = New StringFormat( _
             StringFormatFlags.MeasureTrailingSpaces)
         'We want to know how many characters fit into the printing area:
         e.Graphics.MeasureString( _
             Mid(txtPrint.Text, intCurrentChar + 1), _
-            font, New SizeF(intPrintAreaWidth, intPrintAreaHeight), _
+            font, rectPrintingArea.Size, _
             strFormat, intCharsFitted, intLineCount)
         e.Graphics.DrawString( _
             Mid(txtPrint.Text, intCurrentChar + 1), font, Brushes.Black, _

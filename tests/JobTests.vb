@@ -398,18 +398,40 @@ Public Class JobTests
         Return If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder, "*.pdf").Length, 0)
     End Function
 
-    ''' <summary>Waits until the printer has written one more PDF than before.</summary>
-    Private Sub AssertPrinted(ByVal before As Integer)
+    ''' <summary>
+    ''' Waits until the printer has written one more PDF than before, and returns its text, each
+    ''' page ended by a form feed.
+    ''' </summary>
+    Private Function PrintedText(ByVal before As Integer) As String
         Dim until = Now.AddSeconds(60)
         Do While Printed() = before AndAlso Now < until
             Threading.Thread.Sleep(500)
         Loop
         Assert.Equal(before + 1, Printed)
+        Dim pdf = New IO.DirectoryInfo(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")).GetFiles("*.pdf").OrderBy(Function(f) f.LastWriteTime).Last
+        Do
+            Dim info As New ProcessStartInfo("pdftotext", "-layout """ & pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+            Dim reader = Process.Start(info)
+            Dim text = reader.StandardOutput.ReadToEnd
+            reader.WaitForExit()
+            If reader.ExitCode = 0 OrElse Now > until Then Return text
+            Threading.Thread.Sleep(500)
+        Loop
+    End Function
+
+    ''' <summary>Asserts that each line of the text stands whole on a printed line.</summary>
+    Private Sub AssertWhole(ByVal text As String, ByVal printed As String)
+        Dim spaced As Func(Of String, String) = Function(line) String.Join(" ", line.Split({" "c, vbFormFeed(0)}, StringSplitOptions.RemoveEmptyEntries))
+        Dim lines = printed.Split({vbLf}, StringSplitOptions.None).Select(spaced).ToList
+        For Each line In text.Split({vbNewLine}, StringSplitOptions.RemoveEmptyEntries)
+            Assert.Contains(spaced(line), lines)
+        Next
     End Sub
 
     <Fact> Public Sub Job18_PrintListStartsOnMainViewAndPrintsAlignedLines()
+        Dim stops = String.Join(vbNewLine, Enumerable.Range(1, 50).Select(Function(i) "stop " & i))
         Start(Tasks & "INSERT INTO Categories (Name) VALUES ('Long category name for printing');" &
-              "INSERT INTO ToDo (Title, Description, Priority, Category, Link, Status) VALUES ('Plan trip', 'by train', 10, 3, 'http://rail.example', '0');")
+              "INSERT INTO ToDo (Title, Description, Priority, Category, Link, Status) VALUES ('Plan trip', 'by train" & vbNewLine & stops & "', 10, 3, 'http://rail.example', '0');")
         OnUI(Sub() MainForm.cboToDoView.SelectedIndex = 2)
         ColumnClick(2)
         Dim opened As Integer() = Nothing
@@ -437,10 +459,12 @@ Public Class JobTests
             " [ ]    5  Today                     Buy milk", "Description: two litres", "",
             " [X]    3  Today                     Call Bob", "",
             " [X]    9  Work                      Pay rent", "",
-            " [ ]   10  Long category name for... Plan trip", "Link: http://rail.example", "Description: by train", "",
+            " [ ]   10  Long category name for... Plan trip", "Link: http://rail.example", "Description: by train" & vbNewLine & stops, "",
             " [ ]    8  Work                      Write report", "Link: http://example.com", "Description: quarterly", "",
             "------ --- ------------------------- ------------------------------", "", "", "", "Printed: "}), text.Substring(0, text.IndexOf("Printed: ") + 9))
-        AssertPrinted(before)
+        Dim pages = PrintedText(before)
+        AssertWhole(text, pages)
+        Assert.True(pages.Count(Function(c) c = vbFormFeed(0)) > 1)
     End Sub
 
     <Fact> Public Sub Job19_AboutShowsRegistrationState()
@@ -505,7 +529,7 @@ Public Class JobTests
         OnUI(Sub() Raise(MainForm.lnkRegister, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing)))
         Assert.Contains("           GET IT DONE REGISTRATION FORM" & vbNewLine, text)
         Assert.EndsWith("Remember, you may also register online." & vbNewLine & "http://www.zaltetor.example", text)
-        AssertPrinted(before)
+        AssertWhole(text, PrintedText(before))
     End Sub
 
     <Fact> Public Sub Job24_ErrorNotFatalOnlyClosesTheDialog()
