@@ -393,9 +393,9 @@ Public Class JobTests
     End Sub
 
     ''' <summary>The PDF files that the PDF printer has written so far.</summary>
-    Private Function Printed() As Integer
-        Dim folder = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Return If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder, "*.pdf").Length, 0)
+    Private Function Printed() As IO.FileInfo()
+        Dim folder As New IO.DirectoryInfo(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"))
+        Return If(folder.Exists, folder.GetFiles("*.pdf"), {})
     End Function
 
     ''' <summary>
@@ -404,11 +404,11 @@ Public Class JobTests
     ''' </summary>
     Private Function PrintedText(ByVal before As Integer) As String
         Dim until = Now.AddSeconds(60)
-        Do While Printed() = before AndAlso Now < until
+        Do While Printed.Length = before AndAlso Now < until
             Threading.Thread.Sleep(500)
         Loop
-        Assert.Equal(before + 1, Printed)
-        Dim pdf = New IO.DirectoryInfo(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")).GetFiles("*.pdf").OrderBy(Function(f) f.LastWriteTime).Last
+        Assert.Equal(before + 1, Printed.Length)
+        Dim pdf = Printed.OrderBy(Function(f) f.LastWriteTime).Last
         Do
             Dim info As New ProcessStartInfo("pdftotext", "-layout """ & pdf.FullName & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
             Dim reader = Process.Start(info)
@@ -448,7 +448,7 @@ Public Class JobTests
                             text = form.txtPrint.Text
                             Press("OK")(f)
                         End Sub)
-        Dim before = Printed()
+        Dim before = Printed.Length
         OnUI(Sub() MainForm.mnuPrint2.PerformClick())
         Assert.Equal({0, 2, 4}, opened)
         Assert.Equal(String.Join(vbNewLine, {
@@ -525,7 +525,7 @@ Public Class JobTests
                             text = form.txtPrint.Text
                             Press("OK")(f)
                         End Sub)
-        Dim before = Printed()
+        Dim before = Printed.Length
         OnUI(Sub() Raise(MainForm.lnkRegister, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(Nothing)))
         Assert.Contains("           GET IT DONE REGISTRATION FORM" & vbNewLine, text)
         Assert.EndsWith("Remember, you may also register online." & vbNewLine & "http://www.zaltetor.example", text)
