@@ -10,7 +10,7 @@ Public Class clsAudio
     ' Declarations - Below function needed for Win32 API for managing audio
     <DllImport("winmm.dll", EntryPoint:="mciSendStringA")> _
     Public Shared Function mciSendString(ByVal lpstrCommand As String, ByVal lpstrReturnString As String, _
-                    ByVal uReturnLength As Long, ByVal hwndCallback As Long) As Long
+                    ByVal uReturnLength As Integer, ByVal hwndCallback As IntPtr) As Integer
     End Function
 
 
@@ -133,11 +133,12 @@ Public Class clsAudio
 
         If Me.intPlayerStatus = ePlayerStatus.Ready Or _
                   Me.intPlayerStatus = ePlayerStatus.Stopped Then
+
+            Me.PlayMedia()
+
+            Me.intPlayerStatus = ePlayerStatus.Playing
+
         End If
-
-        Me.PlayMedia()
-
-        Me.intPlayerStatus = ePlayerStatus.Playing
 
     End Sub
 

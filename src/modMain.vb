@@ -12,8 +12,8 @@ Module modMain
     ''' <summary>
     ''' The PlaySound and Sleep API declarations are shared by the whole program.
     ''' </summary>
-    Public Declare Function PlaySound Lib "winmm.dll" Alias "PlaySoundA" (ByVal lpszName As String, ByVal hModule As Long, ByVal dwFlags As Long) As Long
-    Public Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal milliseconds As Long)
+    Public Declare Function PlaySound Lib "winmm.dll" Alias "PlaySoundA" (ByVal lpszName As String, ByVal hModule As IntPtr, ByVal dwFlags As Integer) As Integer
+    Public Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal milliseconds As Integer)
 
     Public Sound As New clsAudio
     Public ADO As New clsADO
