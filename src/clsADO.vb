@@ -59,10 +59,11 @@ Public Class clsADO
         Try
             If SequelStatement = "" Then SequelStatement = SQL
             cmd.CommandText = SequelStatement
-            ' The reader stays open until CloseDataSet. If the query fails, cr keeps its previous
-            ' value.
+            ' The reader stays open until CloseDataSet. If the query fails, there is no reader, so
+            ' reading fails instead of returning the previous query's rows.
             cr = cmd.ExecuteReader
         Catch ex As Exception
+            cr = Nothing
             ThrowError("Error in: GetDataSet" & vbCrLf & ex.Message & vbCrLf & SequelStatement & vbCrLf & "Stack Info: " & vbCrLf & ex.StackTrace, False)
         End Try
     End Sub

@@ -54,12 +54,12 @@ Public Class frmAddToDo
                 txtTitle.Select()
                 Exit Sub
             ElseIf NewTask = False Then
-                ADO.ExSQL("Update ToDo Set Title = """ & txtTitle.Text.Replace("""", "''") & """, Description = """ & txtDescription.Text.Replace("""", "''") & """, Priority = " & tbPri.Value & ", Category = " & cboCategory.SelectedValue & ", Link = """ & txtLink.Text.Replace("""", "''") & """" & " Where ID = " & lblID.Text)
+                ADO.ExSQL("Update ToDo Set Title = """ & txtTitle.Text.Replace("""", """""") & """, Description = """ & txtDescription.Text.Replace("""", """""") & """, Priority = " & tbPri.Value & ", Category = " & cboCategory.SelectedValue & ", Link = """ & txtLink.Text.Replace("""", """""") & """" & " Where ID = " & lblID.Text)
                 Sound.PlayAudio(sBeep)
                 Me.Close()
                 Me.Dispose()
             ElseIf NewTask = True Then
-                ADO.ExSQL("INSERT INTO ToDo ([Title], [Description], [Priority], [Category], [Link], [Status]) VALUES (""" & txtTitle.Text.Replace("""", "''") & """, """ & txtDescription.Text.Replace("""", "''") & """, '" & tbPri.Value & "', " & cboCategory.SelectedValue & ", """ & txtLink.Text.Replace("""", "''") & """, 0)")
+                ADO.ExSQL("INSERT INTO ToDo ([Title], [Description], [Priority], [Category], [Link], [Status]) VALUES (""" & txtTitle.Text.Replace("""", """""") & """, """ & txtDescription.Text.Replace("""", """""") & """, '" & tbPri.Value & "', " & cboCategory.SelectedValue & ", """ & txtLink.Text.Replace("""", """""") & """, 0)")
                 Sound.PlayAudio(sBeep)
                 MainForm.cboToDoView_SelectedIndexChanged(Nothing, Nothing)
                 Me.Close()

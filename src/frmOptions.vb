@@ -99,7 +99,7 @@ Partial Public Class frmOptions
         sName = InputBox("Enter Name For New Category", "New Category")
         If sName = "" Then Exit Sub
         If Len(sName) > 59 Then sName = sName.Substring(0, 59)
-        ADO.ExSQL("Insert Into Categories ([Name]) VALUES (" & Chr(34) & sName.Replace(Chr(34), "''") & Chr(34) & ")")
+        ADO.ExSQL("Insert Into Categories ([Name]) VALUES (" & Chr(34) & sName.Replace(Chr(34), Chr(34) & Chr(34)) & Chr(34) & ")")
         Call Sound.PlayAudio(sBeep)
         ResetCategories()
 
@@ -130,7 +130,7 @@ Partial Public Class frmOptions
         sName = InputBox("Enter a New Name For Category '" & lstCategory.GetItemText(lstCategory.SelectedItem) & "'", "Rename Category")
         If sName = "" Then Exit Sub
         If Len(sName) > 59 Then sName = sName.Substring(0, 59)
-        ADO.ExSQL("Update Categories Set [Name] = " & Chr(34) & sName.Replace(Chr(34), "''") & Chr(34) & " Where ID = " & CStr(lstCategory.SelectedValue))
+        ADO.ExSQL("Update Categories Set [Name] = " & Chr(34) & sName.Replace(Chr(34), Chr(34) & Chr(34)) & Chr(34) & " Where ID = " & CStr(lstCategory.SelectedValue))
         Call Sound.PlayAudio(sBeep)
         ResetCategories()
 

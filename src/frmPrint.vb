@@ -232,6 +232,8 @@ Public Class frmPrint
         ' Print and find number of lines filled
         e.Graphics.MeasureString(Mid(txtPrint.Text, prints + 1), font, drawRectF.Size, drawFormat, charsFilled, linesFilledPerPage)
         e.Graphics.DrawString(Mid(txtPrint.Text, prints + 1), font, Brushes.Black, drawRectF, drawFormat)
+        font.Dispose()
+        drawFormat.Dispose()
 
         ' Advancing by the measured count makes the next page start exactly where this one
         ' stopped.

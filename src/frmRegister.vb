@@ -199,6 +199,8 @@ Invalid:
         e.Graphics.DrawString( _
             Mid(txtPrint.Text, intCurrentChar + 1), font, Brushes.Black, _
             rectPrintingArea, strFormat)
+        font.Dispose()
+        strFormat.Dispose()
         'Keep track of how many characters were fitted:
         intCurrentChar += intCharsFitted
         If intCurrentChar < txtPrint.Text.Length Then
