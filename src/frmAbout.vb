@@ -15,7 +15,7 @@ Public Class frmAbout
 
 #End Region
 
-    Private Sub frmOptions_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub frmAbout_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' KeyPreview is on, so Enter (13) and Escape (27) reach the form before any control and
         ' both close the window. Nothing is passed as sender and e, so btnAction_Click must not
         ' read them.
@@ -122,7 +122,7 @@ Public Class frmAbout
         picRegister.BackgroundImage = MainForm.images.Images(24)
     End Sub
 
-    Private Sub btnGo_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picRegister.MouseDown
+    Private Sub picRegister_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picRegister.MouseDown
         picRegister.BackgroundImage = MainForm.images.Images(25)
 
     End Sub

@@ -218,7 +218,7 @@ Public Class frmMain
             Dim masmenu(3) As System.Windows.Forms.MenuItem
             masmenu(0) = New MenuItem("Show To Do List...", New System.EventHandler(AddressOf ShowToDoList))
             masmenu(0).DefaultItem = True
-            masmenu(1) = New MenuItem("Add New Task", New System.EventHandler(AddressOf NewTaskFromTask))
+            masmenu(1) = New MenuItem("Add New Task", New System.EventHandler(AddressOf NewTaskFromTray))
             masmenu(2) = New MenuItem("-")
             masmenu(3) = New MenuItem("Exit", New System.EventHandler(AddressOf ExitSelect))
             'set masmenu as the ContextMenu for the Icon
@@ -246,7 +246,7 @@ Public Class frmMain
         Me.ShowInTaskbar = True
     End Sub
 
-    Private Sub NewTaskFromTask(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NewTaskFromTray(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Visible = True
         Me.Location = curSpot
         Me.ShowInTaskbar = True

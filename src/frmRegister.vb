@@ -18,7 +18,7 @@ Public Class frmRegister
     Dim mouse_offset As Point
 
 #Region " KeyPress Handler "
-    Private Sub frmOptions_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub frmRegister_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         If e.KeyChar = Chr(Keys.Enter) Or e.KeyChar = Chr(Keys.Escape) Then btnAction_Click(Nothing, Nothing)
     End Sub
 #End Region
