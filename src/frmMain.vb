@@ -5,7 +5,7 @@ Public Class frmMain
     Public Structure aTask
         Public ID As Integer
         Public Title As String
-        Public Decription As String
+        Public Description As String
         Public Link As String
         Public Status As Boolean
         Public Priority As Integer
@@ -54,7 +54,7 @@ Public Class frmMain
                 Tasks(UBound(Tasks)).ID = "99999"
                 Tasks(UBound(Tasks)).Priority = "11"
                 Tasks(UBound(Tasks)).Title = "Register Get It Done"
-                Tasks(UBound(Tasks)).Decription = "Help support Zaltetor Software by registering your copy of Get It Done today!"
+                Tasks(UBound(Tasks)).Description = "Help support Zaltetor Software by registering your copy of Get It Done today!"
                 Tasks(UBound(Tasks)).Link = "http://www.zaltetor.com/products/getItDone/register.aspx"
                 Tasks(UBound(Tasks)).Status = "0"
                 Tasks(UBound(Tasks)).Category = "0"
@@ -65,7 +65,7 @@ Public Class frmMain
                 Tasks(UBound(Tasks)).ID = ADO.Field("ID")
                 Tasks(UBound(Tasks)).Priority = ADO.Field("Priority")
                 Tasks(UBound(Tasks)).Title = ADO.Field("Title")
-                Tasks(UBound(Tasks)).Decription = ADO.Field("Description")
+                Tasks(UBound(Tasks)).Description = ADO.Field("Description")
                 Tasks(UBound(Tasks)).Link = ADO.Field("Link")
                 ' Status is stored as the text '1' for complete and '0' for incomplete; True here
                 ' means complete.
@@ -113,7 +113,7 @@ Public Class frmMain
                 ' Tasks and the list rows share one index, so the selected row's Index picks its
                 ' task record directly.
                 lblItem.Text = Tasks(lstToDo.SelectedItems(0).Index).Title
-                txtDescription.Text = Tasks(lstToDo.SelectedItems(0).Index).Decription
+                txtDescription.Text = Tasks(lstToDo.SelectedItems(0).Index).Description
                 txtLink.Text = Tasks(lstToDo.SelectedItems(0).Index).Link
                 lnkRegister.Visible = False
                 ' Lines the Edit button up with the selected row: the row's top inside the list
@@ -327,7 +327,7 @@ Public Class frmMain
                     Dim infoForm As New frmAddToDo
                     infoForm.NewTask = False
                     infoForm.txtTitle.Text = Tasks(lstToDo.SelectedItems(0).Index).Title
-                    infoForm.txtDescription.Text = Tasks(lstToDo.SelectedItems(0).Index).Decription
+                    infoForm.txtDescription.Text = Tasks(lstToDo.SelectedItems(0).Index).Description
                     infoForm.tbPri.Value = Tasks(lstToDo.SelectedItems(0).Index).Priority
                     infoForm.lblPri.Text = Tasks(lstToDo.SelectedItems(0).Index).Priority
                     infoForm.txtLink.Text = Tasks(lstToDo.SelectedItems(0).Index).Link
@@ -478,22 +478,22 @@ Public Class frmMain
     End Sub
 
 
-    Private bTmpBool As Boolean
+    Private bStatusUnchanged As Boolean
     ''' <summary>
     ''' The indexes match the designer items: Incomplete, Completed, All.
     ''' </summary>
     Sub cboToDoView_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboToDoView.SelectedIndexChanged
-        Me.bTmpBool = False
+        Me.bStatusUnchanged = False
         Select Case cboToDoView.SelectedIndex
             Case 0 'incomplete
-                If Me.ToDoStatus = " Where Status = '0' " Then Me.bTmpBool = True
+                If Me.ToDoStatus = " Where Status = '0' " Then Me.bStatusUnchanged = True
                 Me.ToDoStatus = " Where Status = '0'"
             Case 1 ' complete
                 Me.ToDoStatus = " Where Status = '1'"
             Case 2 ' both
                 Me.ToDoStatus = " "
         End Select
-        If Not Me.bTmpBool Then Me.cboToDoCategory_SelectedIndexChanged(Nothing, Nothing)
+        If Not Me.bStatusUnchanged Then Me.cboToDoCategory_SelectedIndexChanged(Nothing, Nothing)
 
     End Sub
 
@@ -613,12 +613,12 @@ Public Class frmMain
             infoForm.Refresh()
 
             'Don't break anything. this can be the only comand line arugment passed, no 2
-            Dim strAugs() As String
+            Dim strArgs() As String
             ' Element 0 is the program path, so element 1 is the first real argument. "2" starts
             ' the program hidden in the tray.
-            strAugs = System.Environment.GetCommandLineArgs
-            If strAugs.Length > 1 Then
-                If strAugs(1) = "2" Then
+            strArgs = System.Environment.GetCommandLineArgs
+            If strArgs.Length > 1 Then
+                If strArgs(1) = "2" Then
                     IsStartUp = True
                 End If
             End If

@@ -187,7 +187,7 @@ Public Class frmPrint
     Handles pdoc.PrintPage
 
         ' Declaration section
-        Static prints As Integer
+        Static charsPrinted As Integer
         ' Sized in world units, which are points once the page unit is set below.
         Dim font As Font = New Font("Courier New", 10, FontStyle.Regular, GraphicsUnit.World)
         Dim linesPerPage As Integer
@@ -230,21 +230,21 @@ Public Class frmPrint
         drawFormat = New StringFormat(StringFormatFlags.LineLimit)
 
         ' Print and find number of lines filled
-        e.Graphics.MeasureString(Mid(txtPrint.Text, prints + 1), font, drawRectF.Size, drawFormat, charsFilled, linesFilledPerPage)
-        e.Graphics.DrawString(Mid(txtPrint.Text, prints + 1), font, Brushes.Black, drawRectF, drawFormat)
+        e.Graphics.MeasureString(Mid(txtPrint.Text, charsPrinted + 1), font, drawRectF.Size, drawFormat, charsFilled, linesFilledPerPage)
+        e.Graphics.DrawString(Mid(txtPrint.Text, charsPrinted + 1), font, Brushes.Black, drawRectF, drawFormat)
         font.Dispose()
         drawFormat.Dispose()
 
         ' Advancing by the measured count makes the next page start exactly where this one
         ' stopped.
-        prints = prints + charsFilled
+        charsPrinted = charsPrinted + charsFilled
 
         ' Are there more pages
-        If prints < txtPrint.Text.Length Then
+        If charsPrinted < txtPrint.Text.Length Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
-            prints = 0
+            charsPrinted = 0
         End If
 
     End Sub

@@ -76,7 +76,7 @@ Module modMain
         Public RegName As String
         Public RegNum As String
         Public ShowInTask As Integer
-        Public StartUp As Integer '0 = none, 1 = 1 hour, 2 = 30 min, 3 = 10 minutes, 4 = now
+        Public StartUp As Integer '0 = none, 1 = launch, 2 = launch hidden in the tray
 
     End Class
 
