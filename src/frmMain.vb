@@ -44,20 +44,19 @@ Public Class frmMain
             ' Setting Checked on new rows raises ItemCheck. While this flag is True that handler
             ' skips its database update.
             Refreshing = True
-            Dim bStat As Boolean = True
             'Queries to populate the list on the form
             ReDim Tasks(0)
             ADO.GetDataSet(theSQL)
             ' The unregistered build puts a register row first, at index 0. Priority 11 is what
             ' marks it everywhere else; it is never written to the database.
             If Options.Registered = False Then
-                Tasks(UBound(Tasks)).ID = "99999"
-                Tasks(UBound(Tasks)).Priority = "11"
+                Tasks(UBound(Tasks)).ID = 99999
+                Tasks(UBound(Tasks)).Priority = 11
                 Tasks(UBound(Tasks)).Title = "Register Get It Done"
                 Tasks(UBound(Tasks)).Description = "Help support Zaltetor Software by registering your copy of Get It Done today!"
                 Tasks(UBound(Tasks)).Link = "http://www.zaltetor.com/products/getItDone/register.aspx"
-                Tasks(UBound(Tasks)).Status = "0"
-                Tasks(UBound(Tasks)).Category = "0"
+                Tasks(UBound(Tasks)).Status = False
+                Tasks(UBound(Tasks)).Category = 0
                 Tasks(UBound(Tasks)).CategoryName = "Today"
                 ReDim Preserve Tasks(UBound(Tasks) + 1)
             End If
@@ -85,7 +84,7 @@ Public Class frmMain
                 lit.SubItems.Add(Tasks(iLoop).Priority)
                 lit.SubItems.Add(Tasks(iLoop).Title)
                 lit.SubItems.Add(Tasks(iLoop).CategoryName)
-                lit.Checked = Tasks(iLoop).Status = bStat
+                lit.Checked = Tasks(iLoop).Status
             Next
             lstToDo.Update()
             lstToDo.Refresh()
@@ -300,9 +299,9 @@ Public Class frmMain
         ptmpPoint.Y = e.Y + 10
         ' Selects the row under the pointer first, so a right-click acts on that row and not the
         ' old selection.
-        If lstToDo.GetItemAt(e.X, e.Y) Is Nothing = False Then
+        If lstToDo.GetItemAt(e.X, e.Y) IsNot Nothing Then
             lstToDo.Refresh()
-            CType(lstToDo.GetItemAt(e.X, e.Y), ListViewItem).Selected = True
+            lstToDo.GetItemAt(e.X, e.Y).Selected = True
         End If
         If e.Button = Windows.Forms.MouseButtons.Right Then
             If lstToDo.SelectedItems.Count > 0 Then

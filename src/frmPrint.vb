@@ -63,7 +63,6 @@ Public Class frmPrint
         Try
             Dim strOrderBy As String
             Dim strWhere As String
-            Dim bolIncludeTimeStamp As Boolean = True
 
             ' Assigns rather than appends, so the notice always starts the buffer. The hidden
             ' txtPrint holds the whole text that PrintPage later splits into pages.
@@ -124,7 +123,7 @@ Public Class frmPrint
             txtPrint.Text = txtPrint.Text + vbNewLine + vbNewLine
 
             ' Add time stamp
-            If chkTimeStamp.Checked = bolIncludeTimeStamp Then
+            If chkTimeStamp.Checked Then
                 txtPrint.Text = txtPrint.Text + "Printed: " & Now()
             End If
 

@@ -31,14 +31,8 @@ Public Class frmTransfer
             With ClsClip1
                 .SetFormScannedBitmapSize(Me)
                 Me.BackgroundImage = MainForm.picClip.Image
-                With MainForm.picClip
-                    Dim PB1Bmp As System.Drawing.Bitmap = CType(.Image, System.Drawing.Bitmap)
-                    ClsClip1.ApplyScannedBitmap(PB1Bmp)
-                    .Image = PB1Bmp
-                End With
-                Dim f1reg As System.Drawing.Region = Me.Region()
-                .ApplyScannedBitmapRegion(f1reg)
-                Me.Region = f1reg
+                .ApplyScannedBitmap(MainForm.picClip.Image)
+                .ApplyScannedBitmapRegion(Me.Region)
             End With
 
             'Load Categories
