@@ -16,10 +16,10 @@ Public Class frmAbout
 #End Region
 
     Private Sub frmAbout_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        ' KeyPreview is on, so Enter (13) and Escape (27) reach the form before any control and
-        ' both close the window. Nothing is passed as sender and e, so btnAction_Click must not
+        ' KeyPreview is on, so Enter and Escape reach the form before any control and both
+        ' close the window. Nothing is passed as sender and e, so btnAction_Click must not
         ' read them.
-        If e.KeyChar = Chr(13) Or e.KeyChar = Chr(27) Then btnAction_Click(Nothing, Nothing)
+        If e.KeyChar = ChrW(Keys.Enter) Or e.KeyChar = ChrW(Keys.Escape) Then btnAction_Click(Nothing, Nothing)
     End Sub
     Private Sub btnAction_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAction.Click
         Sound.PlayAudio(Application.StartupPath & "\Click.wav")

@@ -73,13 +73,13 @@ Public Class frmAddToDo
     End Sub
 
     Private Sub txtTitle_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTitle.KeyPress
-        If e.keychar = ChrW(13) Then
+        If e.keychar = ChrW(Keys.Enter) Then
             btnAction_Click(Nothing, Nothing)
         End If
     End Sub
 
     Private Sub tbPri_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbPri.KeyPress
-        If e.keychar = ChrW(13) Then
+        If e.keychar = ChrW(Keys.Enter) Then
             btnAction_Click(Nothing, Nothing)
         End If
     End Sub
@@ -93,7 +93,7 @@ Public Class frmAddToDo
     End Sub
 
     Private Sub txtLink_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLink.KeyPress
-        If e.keychar = ChrW(13) Then
+        If e.keychar = ChrW(Keys.Enter) Then
             Call btnAction_Click(Nothing, Nothing)
             e.Handled = True
         End If
@@ -150,7 +150,7 @@ Public Class frmAddToDo
     End Sub
 
     Private Sub cboCategory_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboCategory.KeyPress
-        If e.keychar = ChrW(13) Then
+        If e.keychar = ChrW(Keys.Enter) Then
             btnAction_Click(Nothing, Nothing)
         End If
     End Sub

@@ -365,9 +365,8 @@ Public Class frmMain
                     MsgBox("You cannot delete this item. Once you register your copy of Get It Done, it will be automatically deleted")
                     lnkRegister_LinkClicked(Nothing, Nothing)
                 Else
-                    ' 36 is Yes/No buttons (4) plus the question icon (32). Any answer other than
-                    ' No deletes.
-                    If Not MsgBox("Are you sure you want to delete: " & Tasks(lstToDo.SelectedItems(0).Index).Title & "?", 36, "Confirm Delete") = MsgBoxResult.No Then
+                    ' Any answer other than No deletes.
+                    If Not MsgBox("Are you sure you want to delete: " & Tasks(lstToDo.SelectedItems(0).Index).Title & "?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Confirm Delete") = MsgBoxResult.No Then
                         ADO.ExSQL("Delete From ToDo Where ID = " & Tasks(lstToDo.SelectedItems(0).Index).ID)
                         Sound.PlayAudio(sDelete)
                         Me.cboToDoCategory_SelectedIndexChanged(Nothing, Nothing)

@@ -215,7 +215,7 @@ Partial Public Class frmOptions
         ADO.ExSQL("Update Options Set ShowInTask = " & CStr(Options.ShowInTask))
     End Sub
     Private Sub frmOptions_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        If e.KeyChar = Chr(13) Or e.KeyChar = Chr(27) Then btnOK_Click(Nothing, Nothing)
+        If e.KeyChar = ChrW(Keys.Enter) Or e.KeyChar = ChrW(Keys.Escape) Then btnOK_Click(Nothing, Nothing)
     End Sub
 
     Private Sub btnAdd_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnAdd.MouseUp
@@ -243,7 +243,7 @@ Partial Public Class frmOptions
     End Sub
 
     Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If Asc(e.KeyChar) = 13 Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             btnAdd_Click(Nothing, Nothing)
         End If
     End Sub

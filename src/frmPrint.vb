@@ -21,7 +21,7 @@ Public Class frmPrint
     Private Sub frmPrint_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is on, so Enter reaches the form even when a combo box or check box has
         ' focus, and acts like OK.
-        If e.KeyChar() = Chr(13) Then btnOK_Click(Nothing, Nothing)
+        If e.KeyChar = ChrW(Keys.Enter) Then btnOK_Click(Nothing, Nothing)
     End Sub
 
     ' Resets categories in combo box
