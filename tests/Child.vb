@@ -29,7 +29,11 @@ Public Module Child
                 EndSoon()
             Case "stay"
                 Console.WriteLine("ready")
-            Case "exit"
+            Case "exit", "exit after message"
+                If scenario = "exit after message" Then
+                    Answers.Enqueue(Press("OK"))
+                    MainForm.mnuDeleteToDo.PerformClick()
+                End If
                 MainForm.picEXIT.PerformClick()
                 Dim nag As frmNag = Application.OpenForms.OfType(Of frmNag).First
                 Console.WriteLine("tray {0} nag closable {1}", TrayIcon.Visible, Not nag.tmrReg.Enabled)

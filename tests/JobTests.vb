@@ -17,6 +17,7 @@ Public Class JobTests
         Dim info As New ProcessStartInfo(IO.Path.Combine(Application.StartupPath, "GetItDone.Tests"), """" & IO.Path.Combine(Application.StartupPath, "GetItDone.Tests.exe") & """ " & args)
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
+        info.RedirectStandardError = True
         info.EnvironmentVariables("SCENARIO") = scenario
         Dim p As Process = Process.Start(info)
         If wait AndAlso Not p.WaitForExit(60000) Then
@@ -612,6 +613,11 @@ Public Class JobTests
         Assert.Equal({"tray False nag closable False", "strip gone"}, Said(p))
         Assert.Equal("0", Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Get It Done").GetValue("GID"))
         Assert.Equal({"dialog: frmRegister"}, Said(RunChild("nag register")))
+        ' A message box left owned by the main window must not stop the end before GID is cleared.
+        p = RunChild("exit after message")
+        Assert.Equal({"dialog: You Must First Select A Task To Delete", "tray False nag closable False", "strip gone"}, Said(p))
+        Assert.DoesNotContain("Unhandled Exception", p.StandardError.ReadToEnd)
+        Assert.Equal("0", Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Get It Done").GetValue("GID"))
     End Sub
 
 End Class
