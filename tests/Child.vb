@@ -29,11 +29,11 @@ Public Module Child
                 EndSoon()
             Case "stay"
                 Console.WriteLine("ready")
-            Case "exit", "exit after message"
-                If scenario = "exit after message" Then
-                    Answers.Enqueue(Press("OK"))
-                    MainForm.mnuDeleteToDo.PerformClick()
-                End If
+            Case "exit"
+                ' A message box first, as Delete with nothing selected shows: Mono leaves it owned by
+                ' the main window, and its finalizer must not stop the end before GID is cleared.
+                Answers.Enqueue(Press("OK"))
+                MainForm.mnuDeleteToDo.PerformClick()
                 MainForm.picEXIT.PerformClick()
                 Dim nag As frmNag = Application.OpenForms.OfType(Of frmNag).First
                 Console.WriteLine("tray {0} nag closable {1}", TrayIcon.Visible, Not nag.tmrReg.Enabled)

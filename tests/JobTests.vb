@@ -610,14 +610,10 @@ Public Class JobTests
     <Fact> Public Sub Job23_ExitShowsNagThenEndsWithFlagCleared()
         Start()
         Dim p = RunChild("exit")
-        Assert.Equal({"tray False nag closable False", "strip gone"}, Said(p))
-        Assert.Equal("0", Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Get It Done").GetValue("GID"))
-        Assert.Equal({"dialog: frmRegister"}, Said(RunChild("nag register")))
-        ' A message box left owned by the main window must not stop the end before GID is cleared.
-        p = RunChild("exit after message")
         Assert.Equal({"dialog: You Must First Select A Task To Delete", "tray False nag closable False", "strip gone"}, Said(p))
         Assert.DoesNotContain("Unhandled Exception", p.StandardError.ReadToEnd)
         Assert.Equal("0", Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Get It Done").GetValue("GID"))
+        Assert.Equal({"dialog: frmRegister"}, Said(RunChild("nag register")))
     End Sub
 
 End Class
